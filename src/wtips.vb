@@ -1,0 +1,3 @@
+Public Class wtips
+
+End Class

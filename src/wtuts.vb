@@ -1,0 +1,3 @@
+Public Class wtuts
+
+End Class
