@@ -27,7 +27,7 @@ Friend Class Driver
         Return Path.Combine(Folder, name)
     End Function
 
-    ''' <summary>The fields of each line of a file of the working folder, as numbers where they are.</summary>
+    ''' <summary>The comma-separated fields of each line of a file of the working folder, unquoted.</summary>
     Public Function Read(name As String) As String()()
         Return File.ReadAllLines(Path.Combine(Folder, name)).Select(Function(l) l.Split(","c).Select(Function(f) f.Trim(""""c)).ToArray()).ToArray()
     End Function
@@ -47,6 +47,7 @@ Friend Class Driver
 
     Private Sub Answer(reply As String)
         For Each dialog In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToArray()
+            ' Mono's message box form keeps its text in this field and draws it itself.
             Dim text = dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
             If text IsNot Nothing Then Messages.Add(text.GetValue(dialog))
             For Each box In dialog.Controls.OfType(Of TextBox)()
