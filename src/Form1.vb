@@ -207,7 +207,7 @@ err_cargatest:
 
         Dim respa As String
         Dim mipen As Pen
-        mipen = New Pen(Color.Black, Me.Width = 2)
+        mipen = New Pen(Color.Black, 2)
 
         Dim newreg As Integer
         Dim newepo As Integer
@@ -446,6 +446,8 @@ err_cargatest:
         ' = y(m,ninput+1)=1 - Uso de BIAS
         ' manejo de vector de inputs: x(m,n) = Entrada (respaldo)
         '**************************************************
+        ' Randomize() - Asignación de semilla
+        Randomize()
         For i = 1 To nentepoc
 
             ' Valores Auxiliares para indexar los valores que se vana aleatorizar
@@ -461,9 +463,8 @@ err_cargatest:
                 Dim x2 As Integer
                 Dim banager As Integer
 333:
-                ' Randomize() - Asignación de semilla; Rnd() - Genera numero random entre 0 y 1
+                ' Rnd() - Genera numero random entre 0 y 1
                 ' Se multiplica x nreg y se le suma 1, se incrementa un iterador para indexar su proximo valor
-                Randomize()
                 ' Rnd() is in [0,1), so x1 falls in 1..nregent.
                 x1 = CInt(Int(nregent * Rnd() + 1))
                 banager = 0
@@ -628,9 +629,9 @@ err_cargatest:
 
             res = i
             epocaaux_X_x = Math.Round(res / epoca_resultados)
-            ' A point is drawn only when i is a whole multiple of epoca_resultados, so about 100
-            ' points are drawn whatever the epoch count.
-            If res = epoca_resultados * Fix(res / epoca_resultados) Then
+            ' A point is drawn each time i enters the next of the 100 slots of epoca_resultados
+            ' epochs, so about 100 points are drawn whatever the epoch count.
+            If Fix(i * 100.0 / nentepoc) <> Fix((i - 1) * 100.0 / nentepoc) Then
                 ' One pixel per percent above the axis at y = 230, so 200% reaches y = 30, the
                 ' E=200% tick.
                 grafpaintglobal.FillEllipse(Brushes.Red, New Rectangle(epocaaux_X_y(epocaaux_X_x), CInt(230 - errglobalprom), 5, 5))
