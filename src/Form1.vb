@@ -398,15 +398,15 @@ err_cargatest:
         Next
 
         'Inicializa los pesos sinapticos con valores aleatorios
+        ' Randomize() - Asignación de semilla, una vez para los pesos y el orden de los registros
+        Randomize()
         For m = 1 To (ninput + 1)
             For n = 1 To nintermedia
-                Randomize()
                 w1(m, n) = Rnd() - 0.5
             Next
         Next
         For m = 1 To (nintermedia + 1)
             For n = 1 To noutput
-                Randomize()
                 w2(m, n) = Rnd() - 0.5
             Next
         Next
@@ -446,8 +446,6 @@ err_cargatest:
         ' = y(m,ninput+1)=1 - Uso de BIAS
         ' manejo de vector de inputs: x(m,n) = Entrada (respaldo)
         '**************************************************
-        ' Randomize() - Asignación de semilla
-        Randomize()
         For i = 1 To nentepoc
 
             ' Valores Auxiliares para indexar los valores que se vana aleatorizar
