@@ -108,7 +108,7 @@ err_cargaentr:
         Dim x(100, 12) As Single
         Dim auxentrada As String
         Dim testnormstr As String
-        Dim minlaux As String
+        Dim entrenormstr As String
         Dim ws(12) As Single
 
         muac.ShowDialog()
@@ -143,8 +143,8 @@ err_cargaentr:
         FileClose(1)
 
         'lee las ganacias
-        minlaux = "C:\xx\MTT\ANNZL\entnorm"
-        FileOpen(3, minlaux, OpenMode.Input)
+        entrenormstr = "C:\xx\MTT\ANNZL\entnorm"
+        FileOpen(3, entrenormstr, OpenMode.Input)
         ' The first 12 fields of entnorm are its row 0, the training maxima. Test data is scaled
         ' by the training set's maxima, not its own, so the training set must be loaded before the
         ' test set.
