@@ -748,7 +748,7 @@ err_pesosent:
         Dim w1(8, 15) As Double
         Dim w2(16, 5) As Double
         Dim testnorm(10, 8) As Double
-        Dim inputreg(10, 5) As Double
+        Dim salidaesperada(10, 5) As Double
         Dim testinput(8) As Double
         Dim output(5) As Double
         Dim outputint(16) As Double
@@ -793,7 +793,7 @@ err_pesosent:
         Next
         For m = 1 To nregtest
             For n = 1 To 5
-                inputreg(m, n) = x(m, ninput + n)
+                salidaesperada(m, n) = x(m, ninput + n)
             Next
         Next
 
@@ -813,7 +813,7 @@ err_pesosent:
         For m = 1 To nregtest
             For n = 1 To noutput
                 ' Inverse of the loader's scaling. Example: 0.909 * 1.1 * 50 = 50.
-                resulttest(m, n) = inputreg(m, n) * 1.1 * x(0, (ninput + n))
+                resulttest(m, n) = salidaesperada(m, n) * 1.1 * x(0, (ninput + n))
             Next
         Next
 
