@@ -257,7 +257,6 @@ err_cargatest:
         Dim rutaent As String
         Dim color_e As Color
         Dim color_bg As Color
-        Dim res As Single
         Dim grafpaintglobal As Graphics
         Dim grafpaintindividual As Graphics
         Dim tipo As Integer
@@ -625,8 +624,7 @@ err_cargatest:
             Next
             errglobalprom = errglobalprom / nregent
 
-            res = i
-            epocaaux_X_x = Math.Round(res / epoca_resultados)
+            epocaaux_X_x = Math.Round(i / epoca_resultados)
             ' A point is drawn each time i enters the next of the 100 slots of epoca_resultados
             ' epochs, so about 100 points are drawn whatever the epoch count.
             If Fix(i * 100.0 / nentepoc) <> Fix((i - 1) * 100.0 / nentepoc) Then
