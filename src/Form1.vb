@@ -798,7 +798,7 @@ err_pesosent:
         ' Cells not filled below are written as 0.
         For m = 0 To 10
             For n = 1 To 10
-                resulttest(m, n) = CStr(0)
+                resulttest(m, n) = "0"
             Next
         Next
         ' Header row: the first noutput columns are the expected values, the next noutput the
